@@ -1,6 +1,3 @@
-Imports System.Net
-Imports System.Text.RegularExpressions
-
 ' Drives the real Form1 under Xvfb as a user does: show it, type into txtUrl, click, read lblShow.
 ' Only localhost is pinged.
 Public Class Form1Tests
