@@ -25,7 +25,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnGetIP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetIP.Click
-        bwPing.RunWorkerAsync()
+        If Not bwPing.IsBusy Then bwPing.RunWorkerAsync()
     End Sub
 
     Private Sub bwPing_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwPing.DoWork

@@ -9,11 +9,12 @@ Public Class Form1Tests
         Return f
     End Function
 
-    ' Clicks 开始 with the given host and pumps messages until bwPing is done; tells whether
-    ' the button and the box were seen disabled while it ran.
+    ' Clicks 开始 twice quickly with the given host and pumps messages until bwPing is done;
+    ' tells whether the button and the box were seen disabled while it ran.
     Private Shared Function Ping(f As Form1, host As String) As Boolean
         Dim sawDisabled As Boolean = False
         f.txtUrl.Text = host
+        f.btnGetIP.PerformClick()
         f.btnGetIP.PerformClick()
         Dim deadline As Date = Date.Now.AddSeconds(60)
         Do While f.bwPing.IsBusy AndAlso Date.Now < deadline
