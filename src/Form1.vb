@@ -3,9 +3,6 @@ Imports System.Net.NetworkInformation 'Ping类用于ping的命名空间
 Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' DoWork updates these controls from the worker thread, and with this check off that
-        ' access does not throw.
-        Control.CheckForIllegalCrossThreadCalls = False '跨线程访问控件(如果有两个以上的线程同时访问一个控件,启用)
         initSoft()
     End Sub
 
@@ -30,9 +27,9 @@ Public Class Form1
 
     Private Sub bwPing_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwPing.DoWork
         Try
-            btnGetIP.Enabled = False    '检测过程中按钮不可单击
-            txtUrl.Enabled = False  '检测过程中文本框不可编辑
-            lblShow.Text = ""
+            Me.Invoke(Sub() btnGetIP.Enabled = False)    '检测过程中按钮不可单击
+            Me.Invoke(Sub() txtUrl.Enabled = False)  '检测过程中文本框不可编辑
+            Me.Invoke(Sub() lblShow.Text = "")
 
             Dim timeout As Integer = 5000   '超时，毫秒
             Dim mintPingTimeOut As Integer = 5000   '最小响应时间，初始时赋大值
@@ -40,13 +37,13 @@ Public Class Form1
             ' Only the first resolved address is pinged. An unknown host throws a SocketException,
             ' which is handled below.
             Dim ipSip As IPAddress = Dns.GetHostAddresses(txtUrl.Text)(0)   '解析要连接的站点的IP地址
-            lblShow.Text = string.Format("测试连接 {0}[{1}]", txtUrl.Text, ipSip.ToString)
+            Me.Invoke(Sub() lblShow.Text = string.Format("测试连接 {0}[{1}]", txtUrl.Text, ipSip.ToString))
             Dim pinger As Ping = New Ping()         '发送Ping的对象
             Dim i As Integer
             For i = 1 To 4
-                Application.DoEvents()
+                Me.Invoke(Sub() Application.DoEvents())
                 Dim p As PingReply = pinger.Send(ipSip, timeout)
-                lblShow.Text = lblShow.Text & vbNewLine
+                Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbNewLine)
                 Select Case p.Status
                     Case IPStatus.Success
                         If p.RoundtripTime > mintPingTimeIn Then
@@ -55,28 +52,28 @@ Public Class Form1
                         If p.RoundtripTime < mintPingTimeOut Then
                             mintPingTimeOut = p.RoundtripTime
                         End If
-                        lblShow.Text = lblShow.Text & String.Format("从 {0}回复: 响应时间={1}ms TTL={2}", p.Address.ToString, p.RoundtripTime, p.Options.Ttl.ToString)
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("从 {0}回复: 响应时间={1}ms TTL={2}", p.Address.ToString, p.RoundtripTime, p.Options.Ttl.ToString))
                         ' The pause happens only after a reply. A timeout has already waited up to
                         ' 5000 ms, so four timeouts take about 20 seconds.
                         Threading.Thread.Sleep(1000)
                     Case IPStatus.TimedOut
-                        lblShow.Text = lblShow.Text & String.Format("连接超时")
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("连接超时"))
                     Case Else
-                        lblShow.Text = lblShow.Text & String.Format(p.Status)
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(p.Status))
                 End Select
             Next
             ' Both values still at their starting values means no reply succeeded, so the summary
             ' is skipped.
             If (mintPingTimeOut <> 5000) Or (mintPingTimeIn <> 0) Then
-                lblShow.Text = lblShow.Text & vbCrLf & "响应时间统计:"
-                lblShow.Text = lblShow.Text & String.Format(vbCrLf & "    最小 = {0}ms, 最大 = {1}ms", mintPingTimeOut, mintPingTimeIn)
+                Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbCrLf & "响应时间统计:")
+                Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(vbCrLf & "    最小 = {0}ms, 最大 = {1}ms", mintPingTimeOut, mintPingTimeIn))
             End If
         Catch ex As Net.Sockets.SocketException
-            lblShow.Text = String.Format("未找到主机: {0},请检查输入和网络状况后再试.", txtUrl.Text)
+            Me.Invoke(Sub() lblShow.Text = String.Format("未找到主机: {0},请检查输入和网络状况后再试.", txtUrl.Text))
         Finally
             ' This runs even after a failed lookup, so the controls are never left disabled.
-            btnGetIP.Enabled = True '检测结束,按钮可用
-            txtUrl.Enabled = True   '检测结束,文本框可用
+            Me.Invoke(Sub() btnGetIP.Enabled = True) '检测结束,按钮可用
+            Me.Invoke(Sub() txtUrl.Enabled = True)   '检测结束,文本框可用
         End Try
 
     End Sub

@@ -6,6 +6,8 @@ Public Class Form1Tests
         Dim f As New Form1()
         f.Show()
         Application.DoEvents()
+        ' With this check on, a control touched from bwPing's thread throws.
+        Control.CheckForIllegalCrossThreadCalls = True
         Return f
     End Function
 
