@@ -8,9 +8,9 @@ Public Class Form1
 
     Private Sub initSoft()
         Dim pinger As Ping = New Ping()
-        Dim ips() As IPAddress = Dns.GetHostAddresses("")
         lblShow.Text = "本机IP: "
         Try
+            Dim ips() As IPAddress = Dns.GetHostAddresses("")
             For i As Integer = 0 To ips.Length - 1
                 lblShow.Text = lblShow.Text & string.Format("     [{0}]", ips(i).ToString)
             Next
@@ -52,14 +52,14 @@ Public Class Form1
                         If p.RoundtripTime < mintPingTimeOut Then
                             mintPingTimeOut = p.RoundtripTime
                         End If
-                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("从 {0}回复: 响应时间={1}ms TTL={2}", p.Address.ToString, p.RoundtripTime, p.Options.Ttl.ToString))
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("从 {0}回复: 响应时间={1}ms TTL={2}", p.Address.ToString, p.RoundtripTime, p.Options?.Ttl.ToString))
                         ' The pause happens only after a reply. A timeout has already waited up to
                         ' 5000 ms, so four timeouts take about 20 seconds.
                         Threading.Thread.Sleep(1000)
                     Case IPStatus.TimedOut
                         Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("连接超时"))
                     Case Else
-                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(p.Status))
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(p.Status.ToString))
                 End Select
             Next
             ' Both values still at their starting values means no reply succeeded, so the summary
