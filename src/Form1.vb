@@ -7,7 +7,6 @@ Public Class Form1
     End Sub
 
     Private Sub initSoft()
-        Dim pinger As Ping = New Ping()
         lblShow.Text = "本机IP: "
         Try
             Dim ips() As IPAddress = Dns.GetHostAddresses("")
