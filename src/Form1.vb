@@ -31,8 +31,8 @@ Public Class Form1
             Me.Invoke(Sub() lblShow.Text = "")
 
             Dim timeout As Integer = 5000   '超时，毫秒
-            Dim mintPingTimeOut As Integer = 5000   '最小响应时间，初始时赋大值
-            Dim mintPingTimeIn As Integer = 0   '最大响应时间，初始时赋小值
+            Dim minRoundtripTime As Integer = 5000   '最小响应时间，初始时赋大值
+            Dim maxRoundtripTime As Integer = 0   '最大响应时间，初始时赋小值
             ' Only the first resolved address is pinged. An unknown host throws a SocketException,
             ' which is handled below.
             Dim ipSip As IPAddress = Dns.GetHostAddresses(txtUrl.Text)(0)   '解析要连接的站点的IP地址
@@ -45,11 +45,11 @@ Public Class Form1
                 Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbNewLine)
                 Select Case p.Status
                     Case IPStatus.Success
-                        If p.RoundtripTime > mintPingTimeIn Then
-                            mintPingTimeIn = p.RoundtripTime
+                        If p.RoundtripTime > maxRoundtripTime Then
+                            maxRoundtripTime = p.RoundtripTime
                         End If
-                        If p.RoundtripTime < mintPingTimeOut Then
-                            mintPingTimeOut = p.RoundtripTime
+                        If p.RoundtripTime < minRoundtripTime Then
+                            minRoundtripTime = p.RoundtripTime
                         End If
                         Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("从 {0}回复: 响应时间={1}ms TTL={2}", p.Address.ToString, p.RoundtripTime, p.Options?.Ttl.ToString))
                         ' The pause happens only after a reply. A timeout has already waited up to
@@ -63,9 +63,9 @@ Public Class Form1
             Next
             ' Both values still at their starting values means no reply succeeded, so the summary
             ' is skipped.
-            If (mintPingTimeOut <> 5000) Or (mintPingTimeIn <> 0) Then
+            If (minRoundtripTime <> 5000) Or (maxRoundtripTime <> 0) Then
                 Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbCrLf & "响应时间统计:")
-                Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(vbCrLf & "    最小 = {0}ms, 最大 = {1}ms", mintPingTimeOut, mintPingTimeIn))
+                Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(vbCrLf & "    最小 = {0}ms, 最大 = {1}ms", minRoundtripTime, maxRoundtripTime))
             End If
         Catch ex As Net.Sockets.SocketException
             Me.Invoke(Sub() lblShow.Text = String.Format("未找到主机: {0},请检查输入和网络状况后再试.", txtUrl.Text))
