@@ -35,13 +35,13 @@ Public Class Form1
             Dim maxRoundtripTime As Integer = 0   '最大响应时间，初始时赋小值
             ' Only the first resolved address is pinged. An unknown host throws a SocketException,
             ' which is handled below.
-            Dim ipSip As IPAddress = Dns.GetHostAddresses(txtUrl.Text)(0)   '解析要连接的站点的IP地址
-            Me.Invoke(Sub() lblShow.Text = string.Format("测试连接 {0}[{1}]", txtUrl.Text, ipSip.ToString))
+            Dim hostIp As IPAddress = Dns.GetHostAddresses(txtUrl.Text)(0)   '解析要连接的站点的IP地址
+            Me.Invoke(Sub() lblShow.Text = string.Format("测试连接 {0}[{1}]", txtUrl.Text, hostIp.ToString))
             Dim pinger As Ping = New Ping()         '发送Ping的对象
             Dim i As Integer
             For i = 1 To 4
                 Me.Invoke(Sub() Application.DoEvents())
-                Dim p As PingReply = pinger.Send(ipSip, timeout)
+                Dim p As PingReply = pinger.Send(hostIp, timeout)
                 Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbNewLine)
                 Select Case p.Status
                     Case IPStatus.Success
