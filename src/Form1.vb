@@ -56,9 +56,9 @@ Public Class Form1
                         ' 5000 ms, so four timeouts take about 20 seconds.
                         Threading.Thread.Sleep(1000)
                     Case IPStatus.TimedOut
-                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format("连接超时"))
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & "连接超时")
                     Case Else
-                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(p.Status.ToString))
+                        Me.Invoke(Sub() lblShow.Text = lblShow.Text & p.Status.ToString)
                 End Select
             Next
             ' Both values still at their starting values means no reply succeeded, so the summary
