@@ -31,7 +31,7 @@ Public Class Form1
             Me.Invoke(Sub() lblShow.Text = "")
 
             Dim timeout As Integer = 5000   '超时，毫秒
-            Dim minRoundtripTime As Integer = 5000   '最小响应时间，初始时赋大值
+            Dim minRoundtripTime As Integer = timeout   '最小响应时间，初始时赋大值
             Dim maxRoundtripTime As Integer = 0   '最大响应时间，初始时赋小值
             ' Only the first resolved address is pinged. An unknown host throws a SocketException,
             ' which is handled below.
@@ -63,7 +63,7 @@ Public Class Form1
             Next
             ' Both values still at their starting values means no reply succeeded, so the summary
             ' is skipped.
-            If (minRoundtripTime <> 5000) Or (maxRoundtripTime <> 0) Then
+            If (minRoundtripTime <> timeout) Or (maxRoundtripTime <> 0) Then
                 Me.Invoke(Sub() lblShow.Text = lblShow.Text & vbCrLf & "响应时间统计:")
                 Me.Invoke(Sub() lblShow.Text = lblShow.Text & String.Format(vbCrLf & "    最小 = {0}ms, 最大 = {1}ms", minRoundtripTime, maxRoundtripTime))
             End If
